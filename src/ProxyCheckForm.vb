@@ -21,7 +21,9 @@ Public Class ProxyCheckForm
         Dim time As String
         time = DateTime.Now.ToString()
         time = time.Replace(StringDecoder.DecodeString(":"), StringDecoder.DecodeString(","))
-        Using sw As IO.StreamWriter = File.AppendText(String.Format("source/{0}_{1}_{2}_serv_di/{3}.txt", web, TrackBar1.Value.ToString(), ComboBox1.SelectedItem.ToString(), time))
+        Dim saved As String = String.Format("source/{0}_{1}_{2}_serv_di/{3}.txt", web, TrackBar1.Value.ToString(), ComboBox1.SelectedItem.ToString(), time)
+        Directory.CreateDirectory(Path.GetDirectoryName(saved))
+        Using sw As IO.StreamWriter = File.AppendText(saved)
             sw.WriteLine(data)
         End Using
         Threading.Thread.Sleep(500)
