@@ -44,6 +44,60 @@ Public Class ProxyCheckFormTests
         Assert.Equal(10000, form.TrackBar1.Maximum)
     End Sub
 
+    ' Raises an event the way the control itself does, through its protected On method.
+    Private Shared Sub Raise(control As Control, onMethod As String, e As EventArgs)
+        control.GetType().GetMethod(onMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {e})
+    End Sub
+
+    Private Function ListCounts() As Integer()
+        Return {form.ComboBox1.Items.Count, form.ComboBox2.Items.Count, form.ComboBox3.Items.Count}
+    End Function
+
+    <Fact>
+    Public Sub HttpChoiceFillsTheThreeListsAndUncheckingClearsThem()
+        form.HttpOption.Checked = True
+        Assert.Equal({46, 4, 3}, ListCounts())
+        form.HttpOption.Checked = False
+        Assert.Equal({0, 0, 0}, ListCounts())
+    End Sub
+
+    <Fact>
+    Public Sub Socks4ChoiceFillsTheFirstListAndLeavingItEnablesTheOthers()
+        form.HttpOption.Checked = True
+        form.socks4_bu.Checked = True
+        Assert.Equal({78, 0, 0}, ListCounts())
+        Assert.False(form.ComboBox2.Enabled Or form.ComboBox3.Enabled)
+        form.HttpOption.Checked = True
+        Assert.Equal({46, 4, 3}, ListCounts())
+        Assert.True(form.ComboBox2.Enabled And form.ComboBox3.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub Socks5ChoiceFillsTheFirstListAndUncheckingClearsIt()
+        form.socks5_bu.Checked = True
+        Assert.Equal({10, 0, 0}, ListCounts())
+        Assert.False(form.ComboBox2.Enabled Or form.ComboBox3.Enabled)
+        form.socks5_bu.Checked = False
+        Assert.Equal({0, 0, 0}, ListCounts())
+        Assert.True(form.ComboBox2.Enabled And form.ComboBox3.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub SliderScrollWritesTheTimeout()
+        form.TrackBar1.Value = 2500
+        Raise(form.TrackBar1, "OnScroll", EventArgs.Empty)
+        Assert.Equal("2500", form.prox_timeout.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ListsTakeNoTypedText()
+        For Each list In {form.ComboBox1, form.ComboBox2, form.ComboBox3}
+            Dim typed As New KeyPressEventArgs("x"c)
+            Raise(list, "OnKeyPress", typed)
+            Assert.True(typed.Handled)
+        Next
+    End Sub
+
     <Fact>
     Public Sub FetchSavesTheListUnderSource()
         Dim home = Environment.CurrentDirectory
@@ -61,5 +115,10 @@ Public Class ProxyCheckFormTests
             Environment.CurrentDirectory = home
             Directory.Delete(work, True)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub Button1ShowsItsMessage()
+        Assert.Equal(1, ClickAndCloseMessage(form.Button1))
     End Sub
 End Class
