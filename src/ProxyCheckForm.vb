@@ -17,10 +17,12 @@ Public Class ProxyCheckForm
         End If
         Dim WebClient = New Net.WebClient
         Dim data As String = WebClient.DownloadString(String.Format("dele.txt", web, TrackBar1.Value, ComboBox1.SelectedItem, ComboBox3.SelectedItem, ComboBox2.SelectedItem))
+        WebClient.Dispose()
         Threading.Thread.Sleep(500)
         Dim time As String
         time = DateTime.Now.ToString()
         time = time.Replace(StringDecoder.DecodeString(":"), StringDecoder.DecodeString(","))
+        time = time.Replace("/", "-")
         Dim saved As String = String.Format("source/{0}_{1}_{2}_serv_di/{3}.txt", web, TrackBar1.Value.ToString(), ComboBox1.SelectedItem.ToString(), time)
         Directory.CreateDirectory(Path.GetDirectoryName(saved))
         Using sw As IO.StreamWriter = File.AppendText(saved)

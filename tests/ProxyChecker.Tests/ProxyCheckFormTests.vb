@@ -101,17 +101,22 @@ Public Class ProxyCheckFormTests
     <Fact>
     Public Sub FetchSavesTheListUnderSource()
         Dim home = Environment.CurrentDirectory
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Dim work = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
         Try
             Environment.CurrentDirectory = work
+            ' A short date with slashes must not make folders of the time.
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
             File.WriteAllLines("dele.txt", {"proxy1:8080", "proxy2:3128"})
             form.socks4_bu.Checked = True
             form.ComboBox1.SelectedIndex = 1
             Assert.Equal(1, ClickAndCloseMessage(form.Button2))
             Dim saved = Directory.GetFiles("source", "*.txt", SearchOption.AllDirectories)
             Assert.Single(saved)
+            Assert.Equal(Directory.GetDirectories("source").Single(), Path.GetDirectoryName(saved(0)))
             Assert.Equal(File.ReadAllText("dele.txt") & Environment.NewLine, File.ReadAllText(saved(0)))
         Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
             Environment.CurrentDirectory = home
             Directory.Delete(work, True)
         End Try
