@@ -3,7 +3,7 @@ Imports System.Threading
 
 Public Class ProxyCheckForm
     Private Sub TrackBar1_Scroll(sender As Object, e As EventArgs) Handles TrackBar1.Scroll
-        prox_timeout.Text = ("") + TrackBar1.Value.ToString()
+        prox_timeout.Text = TrackBar1.Value.ToString()
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
@@ -29,7 +29,7 @@ Public Class ProxyCheckForm
             sw.WriteLine(data)
         End Using
         Threading.Thread.Sleep(500)
-        Dim result As Integer = MessageBox.Show(StringDecoder.DecodeString("BŪɪͦТԠ"), "")
+        MessageBox.Show(StringDecoder.DecodeString("BŪɪͦТԠ"), "")
     End Sub
 
 
@@ -220,6 +220,6 @@ Public Class ProxyCheckForm
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim result As Integer = MessageBox.Show("", "")
+        MessageBox.Show("", "")
     End Sub
 End Class
